@@ -757,16 +757,16 @@ Public Class CommSend
 
             Case 21
                 msg = "リレー1 Open"
-                str = "O1"
+                str = My.Settings.Relay1Opem
             Case 22
                 msg = "リレー1 Close"
-                str = "C1"
+                str = My.Settings.Relay1Close
             Case 23
                 msg = "リレー2 Open"
-                str = "O2"
+                str = My.Settings.Relay2Open
             Case 24
                 msg = "リレー2 Close"
-                str = "C2"
+                str = My.Settings.Relay2Close
 
 
             Case 41
