@@ -73,8 +73,12 @@ Friend Module Harness
         Return main
     End Function
 
+    Friend Function LogWindow(ByVal main As CommSend) As LogForm
+        Return main.OwnedForms.OfType(Of LogForm)().Single()
+    End Function
+
     Friend Function LogText(ByVal main As CommSend) As String
-        Return main.OwnedForms.OfType(Of LogForm)().Single().TBLog.Text
+        Return LogWindow(main).TBLog.Text
     End Function
 End Module
 

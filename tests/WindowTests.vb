@@ -21,10 +21,6 @@ Public Class WindowTests
         far.Dispose()
     End Sub
 
-    Private Function Log() As LogForm
-        Return main.OwnedForms.OfType(Of LogForm)().Single()
-    End Function
-
     Private Function MenuChecked(ByVal item As ToolStripMenuItem, ByVal expected As Boolean) As Boolean
         CType(item.OwnerItem, ToolStripMenuItem).ShowDropDown()
         Dim painted As Boolean = PumpUntil(Function() item.Checked = expected)
@@ -35,18 +31,18 @@ Public Class WindowTests
     <Fact>
     Public Sub LogWindowMenuShowsAndHidesItAndClosingOnlyHidesIt()
         main = StartProgram()
-        Assert.False(Log().Visible)
+        Assert.False(LogWindow(main).Visible)
         main.TSMILogWnd.PerformClick()
-        Assert.True(Log().Visible)
+        Assert.True(LogWindow(main).Visible)
         Assert.True(MenuChecked(main.TSMILogWnd, True))
         main.TSMILogWnd.PerformClick()
-        Assert.False(Log().Visible)
+        Assert.False(LogWindow(main).Visible)
         Assert.True(MenuChecked(main.TSMILogWnd, False))
         main.TSMILogWnd.PerformClick()
-        Log().Close()
-        Assert.False(Log().Visible)
+        LogWindow(main).Close()
+        Assert.False(LogWindow(main).Visible)
         main.TSMILogWnd.PerformClick()
-        Assert.True(Log().Visible)
+        Assert.True(LogWindow(main).Visible)
     End Sub
 
     <Fact>
@@ -82,20 +78,20 @@ Public Class WindowTests
                    f.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                    f.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Save").PerformClick()
                End Sub)
-        Log().TSBSave.PerformClick()
-        Assert.Equal(Log().TBLog.Text, IO.File.ReadAllText(file, Encoding.GetEncoding("Shift-JIS")))
+        LogWindow(main).TSBSave.PerformClick()
+        Assert.Equal(LogWindow(main).TBLog.Text, IO.File.ReadAllText(file, Encoding.GetEncoding("Shift-JIS")))
         Assert.Contains("OPEN  : COM1", IO.File.ReadAllText(file, Encoding.GetEncoding("Shift-JIS")))
         IO.File.Delete(file)
-        Log().TSBClear.PerformClick()
-        Assert.Equal("", Log().TBLog.Text)
+        LogWindow(main).TSBClear.PerformClick()
+        Assert.Equal("", LogWindow(main).TBLog.Text)
     End Sub
 
     <Fact>
     Public Sub LogWindowPositionAndSizeAreKeptInTheSettings()
         main = StartProgram()
         main.TSMILogWnd.PerformClick()
-        Log().Location = New Point(150, 120)
-        Log().ClientSize = New Size(500, 300)
+        LogWindow(main).Location = New Point(150, 120)
+        LogWindow(main).ClientSize = New Size(500, 300)
         Application.DoEvents()
         Assert.Equal((New Point(150, 120), New Size(500, 300)), (My.Settings.LogLocation, My.Settings.LogClientSize))
     End Sub
@@ -190,7 +186,7 @@ Public Class WindowTests
             main = StartProgram(False, Sub(d) connect = d.CBConnect.Checked)
             Dim port As SerialPort = main.SPJRL2000F
             Assert.Equal(("COM1", 4800, 7, Parity.Odd, StopBits.Two, True), (port.PortName, port.BaudRate, port.DataBits, port.Parity, port.StopBits, connect))
-            Assert.Equal((True, False, 7, 2), (Log().Visible, main.SSConnect.Visible, My.Settings.WaitTime, My.Settings.LogLevel))
+            Assert.Equal((True, False, 7, 2), (LogWindow(main).Visible, main.SSConnect.Visible, My.Settings.WaitTime, My.Settings.LogLevel))
             Assert.Equal({"R0", "R1", "パターン", "R3"}, {main.BTRelay00.Text, main.BTRelay01.Text, main.BTRelay10.Text, main.BTRelay11.Text})
             Assert.Equal("P2", My.Settings.INPUT)
         Finally
