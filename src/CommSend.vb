@@ -11,7 +11,7 @@ Public Class CommSend
     ''' Returns milliseconds since system start. Wait uses it for timing.
     ''' </summary>
     <DllImport("winmm.dll", CharSet:=CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)> _
- Public Shared Function timeGetTime() As Long
+ Public Shared Function timeGetTime() As UInteger
     End Function 'timeGetTime
 
 #Region "Var"
@@ -58,7 +58,7 @@ Public Class CommSend
             _logForm.Owner = Me
         End If
 
-        Dim msg As String = Format(Date.Now, "yyyy/MM/dd hh:mm:ss")
+        Dim msg As String = Format(Date.Now, "yyyy/MM/dd HH:mm:ss")
         ' Mode 0 writes nothing.
         Select Case mode
             Case 0
@@ -178,7 +178,7 @@ Public Class CommSend
 
             End If
         Catch ex As Exception
-            SetConnectStatus(3, ex.Message.Trim(), "(0x02)")
+            Me.BeginInvoke(New Action(Of Integer, String, String)(AddressOf SetConnectStatus), 3, ex.Message.Trim(), "(0x02)")
         End Try
     End Sub
 #End Region
@@ -218,7 +218,7 @@ Public Class CommSend
 
 
         '前回の終わりにあふれるた改行を除外する(rcv_dataの先頭につく改行を削除する)
-        While (_RcvData(0) = &HA)
+        While (_RcvData.Length > 0 AndAlso _RcvData(0) = &HA)
             '改行のみであれば、ループを抜ける
             ArrayRemove(_RcvData, 0, 1)
             ' ArrayRemove shrinks the array in place. Once it is empty there is no byte 0 left to
@@ -233,7 +233,7 @@ Public Class CommSend
         ' A line ends at the first CR (&HD), and the copy includes the CR. The LF of a CR LF pair
         ' is stripped on the next call. A CR at position 0 does not end a line: it stays and
         ' becomes the first byte of the next line copied. Only one line is taken per call, and
-        ' later complete lines wait in _RcvData until the next chunk arrives.
+        ' RcvAcknowledge calls again for later complete lines left in _RcvData.
         For lngRcvDataOfLine = 0 To _RcvData.Length - 1
             If _RcvData(lngRcvDataOfLine) = &HD Then
                 If lngRcvDataOfLine > 0 Then
@@ -898,8 +898,9 @@ Public Class CommSend
             ' Loop states: 1 writes the command and moves to 2, and 2 waits. Only SetRcvStatus
             ' moves the state to 3, when a matching reply arrives. That reply handler is queued by
             ' BeginInvoke, so it can run only inside the DoEvents calls here and in Wait. Without
-            ' them this loop would always time out.
-            While _Status <> 3
+            ' them this loop would always time out. A nested wait (Tune Stop during Tune Start)
+            ' ends with _Status 0, which ends this one as well.
+            While _Status <> 3 And _Status <> 0
                 Select Case _Status
                     Case 1
                         _Status = 2
@@ -928,7 +929,7 @@ Public Class CommSend
         End Try
 L_EXIT:
         ' Every exit, including timeout and exception, returns _Status to 0. This releases any
-        ' SendCommand(Byte()) call waiting for idle.
+        ' SendCommand(Byte()) call waiting for idle, and an outer SendCommand4Ack.
         _Status = 0
     End Function
     Private Sub SetFrequency(ByVal data As String)
@@ -1049,7 +1050,8 @@ L_EXIT:
     End Sub
     ''' <summary>
     ''' data is the byte array queued by SPJRL2000F_DataReceived. Code 1 means the frequency is
-    ''' already shown by ChaekRcvData.
+    ''' already shown by ChaekRcvData. A CR past the first byte means another complete line is
+    ''' left, and it is read the same way.
     ''' </summary>
     Private Sub RcvAcknowledge(ByVal data As Object)
 
@@ -1060,6 +1062,7 @@ L_EXIT:
         Else
             SetRcvStatus(ret)
         End If
+        If Array.LastIndexOf(_RcvData, CByte(&HD)) > 0 Then RcvAcknowledge(New Byte() {})
 
     End Sub
 
@@ -1101,8 +1104,8 @@ L_EXIT:
                     ResetButtonColor()
                 End If
 
-                ' A non-numeric rate throws, and the Catch returns False as if the dialog were
-                ' cancelled.
+                ' A non-numeric rate throws, and the Catch shows the error and returns False as if
+                ' the dialog were cancelled.
                 SPJRL2000F.BaudRate = com.CBBaudRate.Text.ToString()
                 If com.CBDataBits.Enabled Then
                     Select Case com.CBDataBits.SelectedIndex
@@ -1132,6 +1135,7 @@ L_EXIT:
                 Return False
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
 
@@ -1190,17 +1194,20 @@ L_EXIT:
 
     Private Sub AlarmDetect()
         ' i from 0 to 6 gives four red and three dark phases of 500 ms each, about 3.5 s, ending
-        ' red.
-        For i As Integer = 0 To 6
-            If (i Mod 2 = 0) Then
-                PBAlarm.BackColor = Color.Red
-            Else
-                PBAlarm.BackColor = SystemColors.ControlDarkDark
-            End If
+        ' red. The lamp is set on the UI thread; a window closed meanwhile ends the blink.
+        Try
+            For i As Integer = 0 To 6
+                If (i Mod 2 = 0) Then
+                    Me.BeginInvoke(New MethodInvoker(Sub() PBAlarm.BackColor = Color.Red))
+                Else
+                    Me.BeginInvoke(New MethodInvoker(Sub() PBAlarm.BackColor = SystemColors.ControlDarkDark))
+                End If
 
-            Wait(500)
+                System.Threading.Thread.Sleep(500)
 
-        Next
+            Next
+        Catch ex As InvalidOperationException
+        End Try
 
 
     End Sub

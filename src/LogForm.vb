@@ -24,9 +24,9 @@ Public Class LogForm
 
     Private Sub LogForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddHandler My.Settings.SettingChanging, AddressOf Settings_SettingChanging
-        ' The log fills the area below the tool strip, e.g. a 262-high client with a 25-high strip
-        ' gives 237.
-        TBLog.SetBounds(TBLog.Location.X, TBLog.Location.Y, Me.ClientSize.Width, Me.ClientSize.Height - ToolStrip1.Height)
+        ' The log fills the area from its top to the bottom, e.g. a 262-high client with the box
+        ' at 28 gives 234.
+        TBLog.SetBounds(TBLog.Location.X, TBLog.Location.Y, Me.ClientSize.Width, Me.ClientSize.Height - TBLog.Location.Y)
     End Sub
 
     Private Sub Settings_SettingChanging(ByVal sender As Object, ByVal e As System.Configuration.SettingChangingEventArgs)

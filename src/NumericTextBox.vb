@@ -16,10 +16,10 @@ Public Class NumericTextBox
                 ' char matches it.
                 If Not Regex.IsMatch(strPaste, "^[0-9]+$") Then  '正则表达式，判断是否全是数字
                     For Each ch As Char In AllowKeyChars    '循环 允许输入的特殊字符集合
-                        ' Each allowed char is used as a regex pattern. The paste goes through
-                        ' unchanged if it contains at least one of them, and its other
+                        ' Each allowed char is looked for as itself, escaped. The paste goes
+                        ' through unchanged if it contains at least one of them, and its other
                         ' characters are kept.
-                        If Regex.IsMatch(strPaste, ch) Then '正则表达式，判断这个字符串里面是否有这个特殊字符
+                        If Regex.IsMatch(strPaste, Regex.Escape(ch)) Then '正则表达式，判断这个字符串里面是否有这个特殊字符
                             MyBase.WndProc(m) '如果有，调用消息事件程序 粘贴
                             Return '跳出这个过程
                         End If

@@ -64,10 +64,12 @@ Public Class AmplifierTests
     End Sub
 
     <Fact>
-    Public Sub TuneStopDuringTheWaitSendsTheStopCommand()
+    Public Sub TuneStopDuringTheWaitSendsTheStopCommandAndItsH2EndsBothWaits()
+        far.Replies("P4") = "H2"
         WhileWaiting(Sub() main.BTTuneStart.PerformClick())
         main.BTTuneStart.PerformClick()
         Assert.Equal({"P3", "P4"}, {far.NextCommand(), far.NextCommand()})
+        Assert.Equal((Color.Red, SystemColors.ControlDarkDark, "Tune Start"), (main.PBTune.BackColor, main.PBWarning.BackColor, main.BTTuneStart.Text))
     End Sub
 
     <Fact>
@@ -103,11 +105,14 @@ Public Class AmplifierTests
     End Sub
 
     <Fact>
-    Public Sub AlarmMakesTheAlarmLampBlinkRed()
+    Public Sub AlarmMakesTheAlarmLampBlinkRedFromTheWindowsThread()
+        Dim offThread As Boolean = False
+        AddHandler main.PBAlarm.BackColorChanged, Sub() offThread = offThread Or main.InvokeRequired
         far.Send("I2")
         Assert.True(PumpUntil(Function() main.PBAlarm.BackColor = Color.Red))
         Assert.True(PumpUntil(Function() main.PBAlarm.BackColor = SystemColors.ControlDarkDark))
         Assert.True(PumpUntil(Function() main.PBAlarm.BackColor = Color.Red))
+        Assert.False(offThread)
     End Sub
 
     <Fact>
@@ -118,9 +123,9 @@ Public Class AmplifierTests
     End Sub
 
     <Fact>
-    Public Sub RepliesSplitAcrossChunksOrEndedByCrLfAreStillRead()
-        far.SendBytes({&H44, &H31, &HD, &HA})
-        Assert.True(PumpUntil(Function() main.PBPA.BackColor = Color.Orange))
+    Public Sub RepliesSplitAcrossChunksJoinedInOneOrEndedByCrLfAreAllRead()
+        far.SendBytes({&H44, &H31, &HD, &HA, &H41, &H31, &HD})
+        Assert.True(PumpUntil(Function() main.PBPA.BackColor = Color.Orange AndAlso main.PBPower.BackColor = Color.GreenYellow))
         far.SendBytes({&H44})
         Threading.Thread.Sleep(100)
         far.Send("0")

@@ -102,6 +102,7 @@ Public Class WindowTests
         main = StartProgram()
         Dim shown As (String, String, String) = Nothing
         Dim refused As New List(Of Boolean)
+        Dim pasteError As Exception = Nothing
         OnDialog(Of ConfigForm)(
             Sub(d)
                 shown = (d.NTBWaitTime.Text, d.CBLogLevel.Text, d.TBRelay01.Text)
@@ -110,6 +111,10 @@ Public Class WindowTests
                     GetType(NumericTextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d.NTBWaitTime, {press})
                     refused.Add(press.Handled)
                 Next
+                d.NTBWaitTime.AddAllowChar("+"c)
+                Clipboard.SetText("1+2")
+                Dim paste As Message = Message.Create(d.NTBWaitTime.Handle, &H302, IntPtr.Zero, IntPtr.Zero)
+                pasteError = Record.Exception(Sub() GetType(NumericTextBox).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d.NTBWaitTime, {paste}))
                 d.NTBWaitTime.Text = "3"
                 d.CBLogLevel.Text = "2"
                 d.TBRelay00.Text = ""
@@ -119,6 +124,7 @@ Public Class WindowTests
         main.TSMIOption.PerformClick()
         Assert.Equal(("1", "1", "ANT"), shown)
         Assert.Equal({True, True, False}, refused)
+        Assert.Null(pasteError)
         Assert.Equal((3, 2, "", "ダミー"), (My.Settings.WaitTime, My.Settings.LogLevel, My.Settings.Relay00, My.Settings.Relay11))
         Assert.Equal({"未設定", "ANT", "R2", "ダミー"}, {main.BTRelay00.Text, main.BTRelay01.Text, main.BTRelay10.Text, main.BTRelay11.Text})
 

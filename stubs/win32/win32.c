@@ -73,7 +73,7 @@ unsigned int GetPrivateProfileIntA(const char *app, const char *key, int def, co
 }
 
 /* Milliseconds of a monotonic clock, a DWORD as Windows gives it. */
-unsigned long timeGetTime(void)
+unsigned int timeGetTime(void)
 {
     struct timespec t;
     clock_gettime(CLOCK_MONOTONIC, &t);
