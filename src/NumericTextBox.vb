@@ -116,7 +116,7 @@ Public Class NumericTextBox
             Exit Sub
         End If
 
-        If e.KeyChar = CType(".", Char) Then
+        If e.KeyChar = "."c Then
             If Not _allowDecimal Then
                 e.Handled = True
                 Exit Sub
@@ -132,7 +132,7 @@ Public Class NumericTextBox
                     End If
                 End If
             End If
-        ElseIf e.KeyChar < CType("0"c, Char) OrElse CType("9"c, Char) < e.KeyChar Then
+        ElseIf e.KeyChar < "0"c OrElse "9"c < e.KeyChar Then
             If Array.IndexOf(AllowKeyChars, e.KeyChar) < 0 Then
                 e.Handled = True
             End If
