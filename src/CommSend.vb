@@ -252,7 +252,6 @@ Public Class CommSend
 
         text = ""
         '周波数速報用の解析で、数値を検索
-        Dim i As Integer
 
         ' '@' is followed by three value bytes, so the last start checked is Length-4, and a line
         ' under 4 bytes skips the loop. Each byte prints as two hex digits: bytes &H14 &H25 &H00
@@ -1106,7 +1105,7 @@ L_EXIT:
 
                 ' A non-numeric rate throws, and the Catch shows the error and returns False as if
                 ' the dialog were cancelled.
-                SPJRL2000F.BaudRate = com.CBBaudRate.Text.ToString()
+                SPJRL2000F.BaudRate = com.CBBaudRate.Text
                 If com.CBDataBits.Enabled Then
                     Select Case com.CBDataBits.SelectedIndex
                         Case 0
@@ -1171,10 +1170,7 @@ L_EXIT:
     End Sub
 
     Private Sub RDAntenna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim myRB As RadioButton = CType(sender, RadioButton)
-        Dim myString As String = myRB.Name
-
-        Select Case myString
+        Select Case CType(sender, RadioButton).Name
             Case "RDAntenna1"
                 _SendCommand = 31
             Case "RDAntenna2"
@@ -1486,10 +1482,7 @@ L_EXIT:
         PBAntenna4.BackColor = SystemColors.ControlDarkDark
 
         _SendCommand = 0
-        Dim myRB As Button = CType(sender, Button)
-        Dim myString As String = myRB.Name
-
-        Select Case myString
+        Select Case CType(sender, Button).Name
             Case "BTAntenna1"
                 _SendCommand = 31
             Case "BTAntenna2"
@@ -1594,11 +1587,7 @@ L_EXIT:
     Private Sub BTRelay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTRelayClose2.Click, BTRelayOpen2.Click, BTRelayClose1.Click, BTRelayOpen1.Click
         Me.PBWarning.BackColor = SystemColors.ControlDarkDark
         _SendCommand = 0
-        Dim myRB As Button = CType(sender, Button)
-        Dim myString As String = myRB.Name
-
-
-        Select Case myString
+        Select Case CType(sender, Button).Name
             Case "BTRelayOpen1"
                 _SendCommand = 21
             Case "BTRelayClose1"
@@ -1620,11 +1609,7 @@ L_EXIT:
         Handles BTRelay00.Click, BTRelay01.Click, BTRelay10.Click, BTRelay11.Click
         Me.PBWarning.BackColor = SystemColors.ControlDarkDark
         _SendCommand = 0
-        Dim myRB As Button = CType(sender, Button)
-        Dim myString As String = myRB.Name
-
-
-        Select Case myString
+        Select Case CType(sender, Button).Name
             Case BTRelay00.Name
                 _SendCommand = 41
             Case BTRelay01.Name
