@@ -14,19 +14,16 @@ Public Class IniFileHandler
         ' The API writes into this preallocated buffer; 255 characters hold 254 of text plus the
         ' terminating NUL, so longer values come back cut short.
         Dim Buf As String
-        Dim nRet As Integer
-        Dim Ret As String
 
         ' 文字列用示変数作成
         Buf = Space(255)
 
         ' INIファイルから文字列を取得する
-        nRet = GetPrivateProfileString(lpAppName, lpKeyName, lpDefault, Buf, Len(Buf), lpFileName)
+        GetPrivateProfileString(lpAppName, lpKeyName, lpDefault, Buf, Len(Buf), lpFileName)
 
         ' 取得した文字列を戻り値に設定
-        Ret = Left(Buf, InStr(Buf, Chr(0)) - 1)
-        ' Ret keeps only the text before the first NUL, dropping the buffer's space padding.
-        Return Ret
+        ' Only the text before the first NUL is kept, dropping the buffer's space padding.
+        Return Left(Buf, InStr(Buf, Chr(0)) - 1)
     End Function
 
 End Class
